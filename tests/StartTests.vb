@@ -1,27 +1,3 @@
-Imports Microsoft.Win32
-
-''' <summary>
-''' Opens the main window the way the program starts: My.MyApplication creates Form1's default
-''' instance, which is then shown so that its Load runs, with the stand-in client registered as
-''' its install would.
-''' </summary>
-Friend Class Program
-    Inherits My.MyApplication
-
-    Public Shared ReadOnly Client As String = IO.Path.GetFullPath(IO.Path.Combine(Environment.CurrentDirectory, "../../../../stubs/ica-client"))
-
-    Public Shared Function Open() As Form1
-        Registry.ClassesRoot.CreateSubKey("WinFrameICA\shell\open\command").SetValue("", """" & Client & """ ""%1""")
-        Registry.CurrentUser.CreateSubKey("Software\Citrix").Close()
-        Dim app As New Program()
-        app.OnCreateMainForm()
-        Dim form As Form1 = app.MainForm
-        form.Show()
-        Application.DoEvents()
-        Return form
-    End Function
-End Class
-
 Public Class StartTests
 
     <Fact>

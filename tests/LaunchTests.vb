@@ -1,0 +1,131 @@
+Imports System.IO
+
+''' <summary>
+''' Enumerate, desktop detection, Connect and the command-line launch, against the XML service
+''' stand-in, with the connection file read from the stand-in client's copy.
+''' </summary>
+Public Class LaunchTests
+
+    <Fact>
+    Public Sub EnumerateListsTheResourcesOfTheLogonOrOfAnonymousUsers()
+        Dim form As Form1 = Program.Open()
+        Try
+            Program.LogOn(form, "Alice-123")
+            form.BtnEnum.PerformClick()
+            Assert.Equal({"Notepad (Notepad)", "Lab Desktop (Desktop)"}, form.PubAppList.Items.Cast(Of String))
+            Assert.True(form.BtnConnect.Enabled)
+            form.Anon.Checked = True
+            form.BtnEnum.PerformClick()
+            Assert.Equal({"Calculator (Calculator)"}, form.PubAppList.Items.Cast(Of String))
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChoosingADesktopEnablesTheDesktopViewerAndSaysSoOnce()
+        Dim form As Form1 = Program.Open()
+        Try
+            Program.LogOn(form, "Alice-123")
+            form.BtnEnum.PerformClick()
+            Using messages As New Messages()
+                form.PubAppList.SelectedIndex = 0
+                Assert.False(form.EnableDesktopViewer.Checked)
+                form.PubAppList.SelectedIndex = 1
+                Assert.True(form.EnableDesktopViewer.Checked)
+                form.PubAppList.SelectedIndex = 0
+                form.PubAppList.SelectedIndex = 1
+                Assert.Equal({"Lab Desktop (Desktop) is detected as a desktop." & vbCrLf & "The Desktop Viewer feature has been enabled."}, messages.Shown)
+            End Using
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ConnectHandsTheResourcesConnectionFileToTheClient()
+        Dim form As Form1 = Program.Open()
+        Try
+            Program.LogOn(form, "Alice-123")
+            form.BtnEnum.PerformClick()
+            form.PubAppList.SelectedIndex = 0
+            form.BtnConnect.PerformClick()
+            Dim ica As String() = File.ReadAllLines(Program.Received)
+            Assert.Contains("Address=localhost:1494", ica)
+            Assert.Contains("InitialProgram=#Notepad", ica)
+            Assert.Contains("Username=alice", ica)
+            Assert.Contains("Domain=LAB", ica)
+            Assert.Single(ica, Function(line) Text.RegularExpressions.Regex.IsMatch(line, "^LogonTicket=[0-9A-F]{32}$"))
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CommandLineLaunchesTheResourceWithoutAWindow()
+        Program.Launch("/s:localhost:" & Program.Port, "/a:Notepad", "/u:LAB\alice", "/p:Alice-123", "/silent")
+        Dim ica As String() = File.ReadAllLines(Program.Received)
+        Assert.Contains("Address=localhost:1494", ica)
+        Assert.Contains("InitialProgram=#Notepad", ica)
+        Assert.Contains("Username=alice", ica)
+        Assert.Contains("Domain=LAB", ica)
+    End Sub
+
+    <Fact>
+    Public Sub EnumerateRefusesAMissingServerOrPasswordAndShowsAndLogsARefusedLogon()
+        Dim form As Form1 = Program.Open()
+        Try
+            Using messages As New Messages()
+                form.BtnEnum.PerformClick()
+                Assert.Equal(Drawing.Color.Red, form.SrvList.BackColor)
+                Program.LogOn(form, "")
+                form.BtnEnum.PerformClick()
+                Assert.Equal(Drawing.Color.Red, form.Pwd.BackColor)
+                Program.LogOn(form, "wrong")
+                form.BtnEnum.PerformClick()
+                Assert.Equal({"Please enter/select a target machine",
+                              "Please provide credentials to enumerate resources",
+                              "Error: could not get the list of published resources:" & vbCrLf & "bad-credentials"}, messages.Shown)
+                Assert.Contains("Could not get the list of published resources : bad-credentials", Program.EventLog())
+            End Using
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ConnectRefusesNoResourceADomainWithoutUserAndAServiceError()
+        Dim form As Form1 = Program.Open()
+        Try
+            Using messages As New Messages()
+                form.BtnConnect.Enabled = True
+                form.BtnConnect.PerformClick()
+                Program.LogOn(form, "Alice-123")
+                form.BtnEnum.PerformClick()
+                form.PubAppList.SelectedIndex = 0
+                form.Username.Text = ""
+                form.BtnConnect.PerformClick()
+                form.Username.Text = "alice"
+                form.Pwd.Text = "wrong"
+                form.BtnConnect.PerformClick()
+                Assert.Equal("Please select a target resource", messages.Shown(0))
+                Assert.StartsWith("Domain LAB has been entered but the username is empty.", messages.Shown(1))
+                Assert.Equal("Could not launch the connection :" & vbCrLf & "bad-credentials", messages.Shown.Last)
+                Assert.False(File.Exists(Program.Received))
+            End Using
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Theory>
+    <InlineData("/s:localhost /silent", "the /a: switch is mandatory when using /s: switch.")>
+    <InlineData("/a:Notepad /silent", "the /s: switch is mandatory when using /a: switch.")>
+    <InlineData("/s:localhost /a:Notepad /silent", "User credentials are required.")>
+    <InlineData("/s:localhost:{0} /a:Paint /u:LAB\alice /p:Alice-123 /silent", "Error : Cannot find Paint on localhost:{0}")>
+    Public Sub CommandLineChecksLogTheirErrorAndLaunchNothing(ByVal args As String, ByVal logged As String)
+        Program.Launch(String.Format(args, Program.Port).Split(" "c))
+        Assert.Contains(String.Format(logged, Program.Port), Program.EventLog())
+        Assert.False(File.Exists(Program.Received))
+    End Sub
+End Class
