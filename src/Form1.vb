@@ -85,7 +85,7 @@ Public Class Form1
             Reg.SetValue("XML", XMLPort.Text)
             ' Stored as a string so Load can read it back with an empty-string default and test it
             ' against "".
-            Reg.SetValue("tab", TabControl1.SelectedIndex, Microsoft.Win32.RegistryValueKind.String)
+            Reg.SetValue("tab", CStr(TabControl1.SelectedIndex), Microsoft.Win32.RegistryValueKind.String)
         Catch ex As Exception
             DebugNote("Error : Could save user & domain " + ex.Message)
         End Try

@@ -499,7 +499,7 @@ Module Module1
 
         If Form1.KBLayout.SelectedIndex <> 0 Then
             Select Case Form1.KBLayout.Text
-                Case "Server Default"
+                Case "Server default"
                     file.WriteLine("KeyboardLayout=(Server Default)")
                 Case "User Profile"
                     file.WriteLine("KeyboardLayout=(User Profile)")
@@ -598,7 +598,7 @@ Module Module1
             file.WriteLine("ClientAudio=Off")
         Else
             file.WriteLine("ClientAudio=On")
-            If (Form1.CAMLevel.SelectedText <> "") Then file.WriteLine("AudioBandwidthLimit=" & Form1.CAMLevel.SelectedText)
+            If (Form1.CAMLevel.Text <> "") Then file.WriteLine("AudioBandwidthLimit=" & Form1.CAMLevel.Text)
 
         End If
         If Form1.AllowHotkey.Checked Then file.WriteLine("AllowHotkey=1")

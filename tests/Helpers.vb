@@ -58,8 +58,8 @@ Friend Class Program
 End Class
 
 ''' <summary>
-''' Closes each message box that the program shows while it is in use, keeping its text, so that a
-''' test can run through a modal message.
+''' Closes each message box or other dialog that the program shows while it is in use, keeping a
+''' message box's text, so that a test can run through a modal message or cancel a dialog.
 ''' </summary>
 Friend Class Messages
     Implements IDisposable
@@ -68,8 +68,8 @@ Friend Class Messages
     Private WithEvents Timer As New Timer With {.Interval = 100, .Enabled = True}
 
     Private Sub Timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer.Tick
-        For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm").ToList
-            Shown.Add(box.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
+        For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList
+            If box.GetType.Name = "MessageBoxForm" Then Shown.Add(box.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
             box.Close()
         Next
     End Sub
