@@ -47,6 +47,14 @@ Friend Class Program
         Return String.Join(vbLf, From f In IO.Directory.GetFiles(folder) Select IO.File.ReadAllText(f))
     End Function
 
+    ''' <summary>Opens the window with alice's resources enumerated.</summary>
+    Public Shared Function OpenEnumerated(Optional ByVal keepSettings As Boolean = False) As Form1
+        Dim form As Form1 = Open(keepSettings)
+        LogOn(form, "Alice-123")
+        form.BtnEnum.PerformClick()
+        Return form
+    End Function
+
     ''' <summary>Fills in the General tab with alice's logon at the stand-in service.</summary>
     Public Shared Sub LogOn(ByVal form As Form1, ByVal password As String)
         form.SrvList.Text = "localhost"

@@ -8,10 +8,8 @@ Public Class LaunchTests
 
     <Fact>
     Public Sub EnumerateListsTheResourcesOfTheLogonOrOfAnonymousUsers()
-        Dim form As Form1 = Program.Open()
+        Dim form As Form1 = Program.OpenEnumerated()
         Try
-            Program.LogOn(form, "Alice-123")
-            form.BtnEnum.PerformClick()
             Assert.Equal({"Notepad (Notepad)", "Lab Desktop (Desktop)"}, form.PubAppList.Items.Cast(Of String))
             Assert.True(form.BtnConnect.Enabled)
             form.Anon.Checked = True
@@ -24,10 +22,8 @@ Public Class LaunchTests
 
     <Fact>
     Public Sub ChoosingADesktopEnablesTheDesktopViewerAndSaysSoOnce()
-        Dim form As Form1 = Program.Open()
+        Dim form As Form1 = Program.OpenEnumerated()
         Try
-            Program.LogOn(form, "Alice-123")
-            form.BtnEnum.PerformClick()
             Using messages As New Messages()
                 form.PubAppList.SelectedIndex = 0
                 Assert.False(form.EnableDesktopViewer.Checked)
@@ -44,10 +40,8 @@ Public Class LaunchTests
 
     <Fact>
     Public Sub ConnectHandsTheResourcesConnectionFileToTheClient()
-        Dim form As Form1 = Program.Open()
+        Dim form As Form1 = Program.OpenEnumerated()
         Try
-            Program.LogOn(form, "Alice-123")
-            form.BtnEnum.PerformClick()
             form.PubAppList.SelectedIndex = 0
             form.BtnConnect.PerformClick()
             Dim ica As String() = File.ReadAllLines(Program.Received)

@@ -9,9 +9,7 @@ Public Class OptionsTests
 
     ''' <summary>Opens the window with alice's resources listed and Notepad chosen.</summary>
     Private Shared Function OpenWithNotepad(Optional ByVal keepSettings As Boolean = False) As Form1
-        Dim form As Form1 = Program.Open(keepSettings)
-        Program.LogOn(form, "Alice-123")
-        form.BtnEnum.PerformClick()
+        Dim form As Form1 = Program.OpenEnumerated(keepSettings)
         form.PubAppList.SelectedIndex = 0
         Return form
     End Function
