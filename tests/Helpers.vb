@@ -31,14 +31,16 @@ Friend Class Program
         Return form
     End Function
 
-    ''' <summary>Runs the program with these arguments until it exits.</summary>
-    Public Shared Sub Launch(ByVal ParamArray args As String())
+    ''' <summary>Runs the program with these arguments until it exits, and returns what it printed.</summary>
+    Public Shared Function Launch(ByVal ParamArray args As String()) As String
         Install()
-        Using process As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", "CitrixQuickLaunch.exe """ & String.Join(""" """, args) & """") With {.UseShellExecute = False})
+        Using process As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", "CitrixQuickLaunch.exe """ & String.Join(""" """, args) & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim output As Task(Of String) = process.StandardOutput.ReadToEndAsync()
             Assert.True(process.WaitForExit(60000))
+            Threading.Thread.Sleep(1000)
+            Return output.Result
         End Using
-        Threading.Thread.Sleep(1000)
-    End Sub
+    End Function
 
     ''' <summary>All the entries the program logged so far, as one text.</summary>
     Public Shared Function EventLog() As String

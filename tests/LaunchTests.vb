@@ -112,6 +112,13 @@ Public Class LaunchTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DebugPrintsTheNotesOnlyWithItsSwitch()
+        Dim note As String = "CQL " & GetType(Form1).Assembly.GetName.Version.ToString & " -- ERROR: PubApp specified without DDC name"
+        Assert.Contains(note, Program.Launch("/debug", "/a:Notepad", "/silent"))
+        Assert.DoesNotContain(note, Program.Launch("/a:Notepad", "/silent"))
+    End Sub
+
     <Theory>
     <InlineData("/s:localhost /silent", "the /a: switch is mandatory when using /s: switch.")>
     <InlineData("/a:Notepad /silent", "the /s: switch is mandatory when using /a: switch.")>

@@ -13,4 +13,18 @@ Public Class StartTests
             form.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheProgramsTitleAndVersion()
+        Dim form As Form1 = Program.Open()
+        Try
+            Using messages As New Messages()
+                form.BtnAbout.PerformClick()
+            End Using
+            Assert.Equal("About Citrix QuickLaunch", My.MyProject.Forms.About.Text)
+            Assert.Equal("Version " & GetType(Form1).Assembly.GetName.Version.ToString, My.MyProject.Forms.About.LabelVersion.Text)
+        Finally
+            form.Close()
+        End Try
+    End Sub
 End Class
