@@ -44,12 +44,7 @@ Public Class LaunchTests
         Try
             form.PubAppList.SelectedIndex = 0
             form.BtnConnect.PerformClick()
-            Dim ica As String() = File.ReadAllLines(Program.Received)
-            Assert.Contains("Address=localhost:1494", ica)
-            Assert.Contains("InitialProgram=#Notepad", ica)
-            Assert.Contains("Username=alice", ica)
-            Assert.Contains("Domain=LAB", ica)
-            Assert.Single(ica, Function(line) Text.RegularExpressions.Regex.IsMatch(line, "^LogonTicket=[0-9A-F]{32}$"))
+            Assert.Single(ReceivedNotepadForAlice(), Function(line) Text.RegularExpressions.Regex.IsMatch(line, "^LogonTicket=[0-9A-F]{32}$"))
         Finally
             form.Close()
         End Try
@@ -58,12 +53,18 @@ Public Class LaunchTests
     <Fact>
     Public Sub CommandLineLaunchesTheResourceWithoutAWindow()
         Program.Launch("/s:localhost:" & Program.Port, "/a:Notepad", "/u:LAB\alice", "/p:Alice-123", "/silent")
+        ReceivedNotepadForAlice()
+    End Sub
+
+    ''' <summary>The connection file that the stand-in client received, checked for alice's Notepad.</summary>
+    Private Shared Function ReceivedNotepadForAlice() As String()
         Dim ica As String() = File.ReadAllLines(Program.Received)
         Assert.Contains("Address=localhost:1494", ica)
         Assert.Contains("InitialProgram=#Notepad", ica)
         Assert.Contains("Username=alice", ica)
         Assert.Contains("Domain=LAB", ica)
-    End Sub
+        Return ica
+    End Function
 
     <Fact>
     Public Sub EnumerateRefusesAMissingServerOrPasswordAndShowsAndLogsARefusedLogon()
