@@ -56,9 +56,9 @@ Public Class Form1
                 Case True
                     Select Case SrvList.Contains(";")
                         Case userexist
-                            If SrvList.Substring(0, SrvList.IndexOf(";")).ToLower <> Me.SrvList.SelectedText.ToLower Then
+                            If SrvList.Substring(0, SrvList.IndexOf(";")).ToLower <> Me.SrvList.Text.ToLower Then
                                 SrvList.Replace(Me.SrvList.SelectedText + ";", "")
-                                SrvList = Me.SrvList.SelectedText + ";" + SrvList
+                                SrvList = Me.SrvList.Text + ";" + SrvList
                             End If
                             SrvList2 = RemoveDuplicates(SrvList)
                             Reg2.SetValue("server", SrvList2)
@@ -142,7 +142,7 @@ Public Class Form1
                 If param.Contains("/u:") Then
                     QuickLaunch = True
                     TargetUser = param.Substring(3)
-                    TargetDomain = TargetUser.Substring(0, TargetUser.IndexOf("\"))
+                    If TargetUser.Contains("\") Then TargetDomain = TargetUser.Substring(0, TargetUser.IndexOf("\"))
                     TargetUser = TargetUser.Substring(TargetUser.IndexOf("\") + 1)
                     DebugNote("Target user : " + TargetUser)
                     DebugNote("Target domain : " + TargetDomain)
@@ -500,8 +500,8 @@ Public Class Form1
         For i = 1 To 10
             mShiftHK(i).SelectedIndex = 3
             mFuncHK(i).SelectedIndex = 17
-            HKchar(i) = 3
-            HKShift(i) = 17
+            HKchar(i) = 17
+            HKShift(i) = 3
         Next
     End Sub
 

@@ -186,6 +186,7 @@ Module Module1
         End If
         str = File.CreateText(temp & "\response.xml")
         Dim xmlResponse As String = responseStreamReader.ReadToEnd()
+        xmlReply.Close()
         xmlResponse = xmlResponse.Replace("NFuse.dtd", "CQLDTD.DLL")
         str.WriteLine(xmlResponse)
         str.Close()
@@ -309,8 +310,8 @@ Module Module1
         writer.WriteStartElement("SessionSettings")
         writer.WriteElementString("ColorDepth", "24bpp")
         writer.WriteElementString("EncryptionLevel", "basic")
-        writer.WriteString(Form1.Domain.Text)
-        writer.WriteElementString("UserName", Form1.Username.Text)
+        writer.WriteElementString("Domain", If(QuickLaunch, TargetDomain, Form1.Domain.Text))
+        writer.WriteElementString("UserName", If(QuickLaunch, TargetUser, Form1.Username.Text))
         writer.WriteStartElement("FarmName")
         writer.WriteEndElement()
         writer.WriteElementString("SpecialFolderRedirection", "Off")
@@ -367,7 +368,13 @@ Module Module1
         End Try
         xmlRequestStream.Write(xmlPostBuffer, 0, xmlPostBuffer.Length)
         xmlRequestStream.Close()
-        Dim xmlReply As WebResponse = xmlRequest.GetResponse()
+        Dim xmlReply As WebResponse
+        Try
+            xmlReply = xmlRequest.GetResponse()
+        Catch ex As Exception
+            DebugNote("GetXASrv ERROR : " & ex.Message & " when trying to get response from XML")
+            Return "Error-" & ex.Message & " trying to get response from XML"
+        End Try
         Dim responseStream As Stream = xmlReply.GetResponseStream()
         Dim responseStreamReader As New StreamReader(responseStream)
         If (File.Exists(temp & "\response.xml")) Then
@@ -375,6 +382,7 @@ Module Module1
         End If
         str = File.CreateText(temp & "\response.xml")
         Dim xmlResponse As String = responseStreamReader.ReadToEnd()
+        xmlReply.Close()
         xmlResponse = xmlResponse.Replace("NFuse.dtd", "CQLDTD.DLL")
         str.WriteLine(xmlResponse)
         str.Close()
@@ -421,7 +429,7 @@ Module Module1
         Dim loc As String = SaveICAFile("")
         DebugNote("location  " & loc)
         Form1.ProgressBar1.Maximum = 14
-        If loc.Contains("Error") Then
+        If loc.ToLower.Contains("error") Then
             If SilentMode = False Then MsgBox("Could not launch the connection :" & vbCrLf & loc.Replace("Error-", ""), MsgBoxStyle.Critical, "Citrix QuickLaunch")
             LogEvent("Could not launch the connection : " & loc.Replace("Error-", ""), "Error", "0")
             Exit Sub
@@ -554,6 +562,8 @@ Module Module1
                 If SilentMode = False Then MessageBox.Show(Form1, "Error: could not get the list of published resources:" & vbCrLf & retour.Substring(retour.IndexOf("##") + 2), "Citrix QuickLaunch")
                 LogEvent("Error while getting list of published resources: " & retour.Substring(retour.IndexOf("##") + 2), "Error", 0)
                 Application.Exit()
+                file.Close()
+                Return "Error-" & retour.Substring(retour.IndexOf("##") + 2)
             Else
                 Dim ppubapp As Integer = Form1.PubAppList.FindString(TargetPubApp)
                 If ppubapp <> -1 Then
@@ -563,6 +573,8 @@ Module Module1
                     If SilentMode = False Then MessageBox.Show(Form1, TargetPubApp & " can't be found on " & TargetSrv, "Citrix QuickLaunch ERROR")
                     LogEvent("Error : Cannot find " & TargetPubApp & " on " & TargetSrv, "Error", 0)
                     Application.Exit()
+                    file.Close()
+                    Return "Error-Cannot find " & TargetPubApp & " on " & TargetSrv
                 End If
             End If
         End If
@@ -573,9 +585,10 @@ Module Module1
         Form1.ProgressBar1.Value = 6
         file.WriteLine("[" & icasection & "]")
         Dim xa As String = GetXASrv(pubapp)
-        If xa.ToLower.Contains("error") Then
+        If xa.ToLower.Contains("error") Or Not xa.Contains("##") Then
             DebugNote("SaveICAFile() : error while trying to get the resource " & xa)
             LogEvent("error while trying to query the target VDA " & xa, "Error", 0)
+            file.Close()
             Return "Error-" & xa.Replace("Error-", "")
         End If
         file.WriteLine("Address=" & xa.Substring(0, xa.IndexOf("##")))

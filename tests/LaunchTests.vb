@@ -103,9 +103,21 @@ Public Class LaunchTests
                 form.Username.Text = "alice"
                 form.Pwd.Text = "wrong"
                 form.BtnConnect.PerformClick()
+                Using service As New Net.HttpListener()
+                    service.Prefixes.Add("http://localhost:" & CInt(Program.Port) + 1 & "/")
+                    service.Start()
+                    service.BeginGetContext(Sub(request)
+                                                Dim response As Net.HttpListenerResponse = service.EndGetContext(request).Response
+                                                response.StatusCode = 503
+                                                response.Close()
+                                            End Sub, Nothing)
+                    form.XMLPort.Text = CInt(Program.Port) + 1
+                    form.BtnConnect.PerformClick()
+                End Using
                 Assert.Equal("Please select a target resource", messages.Shown(0))
                 Assert.StartsWith("Domain LAB has been entered but the username is empty.", messages.Shown(1))
-                Assert.Equal("Could not launch the connection :" & vbCrLf & "bad-credentials", messages.Shown.Last)
+                Assert.Equal("Could not launch the connection :" & vbCrLf & "bad-credentials", messages.Shown(3))
+                Assert.Equal("Could not launch the connection :" & vbCrLf & "The remote server returned an error: (503) Service Unavailable. trying to get response from XML", messages.Shown.Last)
                 Assert.False(File.Exists(Program.Received))
             End Using
         Finally
@@ -125,8 +137,9 @@ Public Class LaunchTests
     <InlineData("/a:Notepad /silent", "the /s: switch is mandatory when using /a: switch.")>
     <InlineData("/s:localhost /a:Notepad /silent", "User credentials are required.")>
     <InlineData("/s:localhost:{0} /a:Paint /u:LAB\alice /p:Alice-123 /silent", "Error : Cannot find Paint on localhost:{0}")>
+    <InlineData("/s:localhost:{0} /a:Notepad /u:alice /p:Alice-123 /silent", "Error while getting list of published resources: bad-credentials")>
     Public Sub CommandLineChecksLogTheirErrorAndLaunchNothing(ByVal args As String, ByVal logged As String)
-        Program.Launch(String.Format(args, Program.Port).Split(" "c))
+        Assert.DoesNotContain("ArgumentOutOfRangeException", Program.Launch(String.Format(args, Program.Port).Split(" "c)))
         Assert.Contains(String.Format(logged, Program.Port), Program.EventLog())
         Assert.False(File.Exists(Program.Received))
     End Sub
