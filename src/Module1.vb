@@ -436,7 +436,7 @@ Module Module1
         End If
         Form1.ProgressBar1.Value = 10
         DebugNote("calling " & icalocation)
-        Shell(icalocation & " " & loc, AppWinStyle.NormalFocus)
+        Shell("""" & icalocation & """ """ & loc & """", AppWinStyle.NormalFocus)
         Form1.ProgressBar1.Maximum = 14
         Form1.ProgressBar1.Value = 11
         DebugNote("LaunchICASession Exit")
