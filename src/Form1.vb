@@ -112,7 +112,7 @@ Public Class Form1
         ForceDebug = False
         Dim errNOParam As Boolean = False
         Dim Reg2, Reg3 As Microsoft.Win32.RegistryKey
-        Dim dpix1000, dpiy1000 As Single
+        Dim dpiX, dpiY As Single
         Dim dpiw81 As Integer
 
         'commandline handling
@@ -207,12 +207,12 @@ Public Class Form1
         End Try
 
         Using g As Graphics = Me.CreateGraphics
-            dpix1000 = g.DpiX
-            dpiy1000 = g.DpiY
+            dpiX = g.DpiX
+            dpiY = g.DpiY
         End Using
 
-        DebugNote("Checking DPI level X:" & dpix1000 & " Y:" & dpiy1000 & " dpiw81:" & dpiw81)
-        If dpix1000 < 100 Or dpiy1000 < 100 Then
+        DebugNote("Checking DPI level X:" & dpiX & " Y:" & dpiY & " dpiw81:" & dpiw81)
+        If dpiX < 100 Or dpiY < 100 Then
             Me.Size = New System.Drawing.Size(613, 435)
         Else
             DebugNote("Higher DPI detected ")
@@ -418,13 +418,13 @@ Public Class Form1
     End Sub
 
     Private Sub BtnOptions_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim dpix1000, dpiy1000 As Single
+        Dim dpiX, dpiY As Single
         Using g As Graphics = Me.CreateGraphics
-            dpix1000 = g.DpiX
-            dpiy1000 = g.DpiY
+            dpiX = g.DpiX
+            dpiY = g.DpiY
         End Using
 
-        DebugNote("DPI : " & dpix1000 & " " & dpiy1000)
+        DebugNote("DPI : " & dpiX & " " & dpiY)
         Me.AutoSize = True
         Me.Size = New System.Drawing.Size(613, 479)
         Me.BtnConnect.Location = New System.Drawing.Point(127, Me.BtnConnect.Location.Y)
@@ -435,7 +435,7 @@ Public Class Form1
         Me.XMLPort.ForeColor = Color.Black
     End Sub
 
-    Private Sub BtnConnect1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnConnect.Click
+    Private Sub BtnConnect_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnConnect.Click
         If PubAppList.Text <> "" Then
             ProgressBar1.Maximum = 14
             ProgressBar1.Value = 1

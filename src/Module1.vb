@@ -190,13 +190,13 @@ Module Module1
         xmlResponse = xmlResponse.Replace("NFuse.dtd", "CQLDTD.DLL")
         str.WriteLine(xmlResponse)
         str.Close()
-        Dim x As StreamReader = File.OpenText(temp & "\response.xml")
-        Dim buffer As String = x.ReadToEnd
+        Dim responseFile As StreamReader = File.OpenText(temp & "\response.xml")
+        Dim buffer As String = responseFile.ReadToEnd
         For Each line As String In Split(buffer, vbCrLf)
             If line.Contains("<ErrorId>") Then
                 Dim tmp As String = line.Substring(line.IndexOf("<ErrorId>") + 9, (line.IndexOf("</ErrorId>") - line.IndexOf("<ErrorId>"))).Replace("</ErrorId", "")
                 DebugNote("GetListPubAppsXD7 XML ERROR : " & tmp)
-                x.Close()
+                responseFile.Close()
                 Try
                     File.Delete(temp & "\test.xml")
                     File.Delete(temp & "\response.xml")
@@ -223,7 +223,7 @@ Module Module1
             End If
         Next
 
-        x.Close()
+        responseFile.Close()
         Try
             File.Delete(temp & "\test.xml")
             File.Delete(temp & "\response.xml")
@@ -386,7 +386,7 @@ Module Module1
         xmlResponse = xmlResponse.Replace("NFuse.dtd", "CQLDTD.DLL")
         str.WriteLine(xmlResponse)
         str.Close()
-        Dim x As StreamReader = File.OpenText(temp & "\response.xml")
+        Dim responseFile As StreamReader = File.OpenText(temp & "\response.xml")
 
         Dim doc2 As New XmlDocument
         doc2.XmlResolver = Nothing
@@ -410,7 +410,7 @@ Module Module1
         Next
 
 
-        x.Close()
+        responseFile.Close()
         Try
             File.Delete(temp & "\test.xml")
             File.Delete(temp & "\response.xml")
@@ -565,10 +565,10 @@ Module Module1
                 file.Close()
                 Return "Error-" & retour.Substring(retour.IndexOf("##") + 2)
             Else
-                Dim ppubapp As Integer = Form1.PubAppList.FindString(TargetPubApp)
-                If ppubapp <> -1 Then
-                    Form1.PubAppList.SelectedIndex = ppubapp
-                    Form1.PubAppList.SelectedText = Form1.PubAppList.Items(ppubapp)
+                Dim pubAppIndex As Integer = Form1.PubAppList.FindString(TargetPubApp)
+                If pubAppIndex <> -1 Then
+                    Form1.PubAppList.SelectedIndex = pubAppIndex
+                    Form1.PubAppList.SelectedText = Form1.PubAppList.Items(pubAppIndex)
                 Else
                     If SilentMode = False Then MessageBox.Show(Form1, TargetPubApp & " can't be found on " & TargetSrv, "Citrix QuickLaunch ERROR")
                     LogEvent("Error : Cannot find " & TargetPubApp & " on " & TargetSrv, "Error", 0)
