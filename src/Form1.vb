@@ -9,8 +9,8 @@ Public Class Form1
     Public Function RemoveDuplicates(ByVal items As String) As String
         Dim result As New System.Text.StringBuilder()
         For Each item As String In Split(items, ";")
-            If result.ToString().IndexOf(item.ToString) = -1 Then
-                result.Append(item.ToString + ";")
+            If result.ToString().IndexOf(item) = -1 Then
+                result.Append(item + ";")
             End If
         Next
         ' Strips the trailing separator. If nothing was kept (empty input), LastIndexOf returns -1
@@ -50,7 +50,6 @@ Public Class Form1
             ElseIf SrvList <> "" And Not (SrvList.ToLower.Contains(Me.SrvList.Text.ToLower)) Then
                 SrvList = Me.SrvList.Text + ";" + SrvList
             End If
-            Dim SrvList2 = ""
             ' Only a list with several servers is deduplicated; a single name is written as it is.
             Select Case SrvList.Contains(";")
                 Case True
@@ -60,8 +59,7 @@ Public Class Form1
                                 SrvList.Replace(Me.SrvList.SelectedText + ";", "")
                                 SrvList = Me.SrvList.Text + ";" + SrvList
                             End If
-                            SrvList2 = RemoveDuplicates(SrvList)
-                            Reg2.SetValue("server", SrvList2)
+                            Reg2.SetValue("server", RemoveDuplicates(SrvList))
                     End Select
                 Case Else
                     Reg2.SetValue("server", SrvList)
@@ -761,7 +759,7 @@ Public Class Form1
                 MsgBox("Error: could not get the list of published resources:" & vbCrLf & _
                         result.Substring(result.IndexOf("##") + 2), MsgBoxStyle.Critical, "Citrix QuickLaunch")
             End If
-            LogEvent("Could not get the list of published resources : " & result.Substring(result.IndexOf("##") + 2), "Error", "0")
+            LogEvent("Could not get the list of published resources : " & result.Substring(result.IndexOf("##") + 2), "Error", 0)
             Me.Cursor = Cursors.Default
             PubAppList.Visible = False
             PubAppList.Items.Clear()

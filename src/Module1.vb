@@ -431,7 +431,7 @@ Module Module1
         Form1.ProgressBar1.Maximum = 14
         If loc.ToLower.Contains("error") Then
             If SilentMode = False Then MsgBox("Could not launch the connection :" & vbCrLf & loc.Replace("Error-", ""), MsgBoxStyle.Critical, "Citrix QuickLaunch")
-            LogEvent("Could not launch the connection : " & loc.Replace("Error-", ""), "Error", "0")
+            LogEvent("Could not launch the connection : " & loc.Replace("Error-", ""), "Error", 0)
             Exit Sub
         End If
         Form1.ProgressBar1.Value = 10
@@ -556,8 +556,7 @@ Module Module1
         Dim icasection As String = ""
         Form1.ProgressBar1.Value = 5
         If QuickLaunch Then
-            Dim retour As String = ""
-            retour = GetListPubAppsXD7(Form1, Form1.PubAppList, Form1.ProgressBar1)
+            Dim retour As String = GetListPubAppsXD7(Form1, Form1.PubAppList, Form1.ProgressBar1)
             If retour.ToLower.Contains("error") Then
                 If SilentMode = False Then MessageBox.Show(Form1, "Error: could not get the list of published resources:" & vbCrLf & retour.Substring(retour.IndexOf("##") + 2), "Citrix QuickLaunch")
                 LogEvent("Error while getting list of published resources: " & retour.Substring(retour.IndexOf("##") + 2), "Error", 0)
@@ -616,9 +615,7 @@ Module Module1
         End If
         If Form1.AllowHotkey.Checked Then file.WriteLine("AllowHotkey=1")
 
-        Dim tmp As String
-        tmp = Form1.DisplayColor.Text
-        Select Case tmp
+        Select Case Form1.DisplayColor.Text
             Case "4 bit" : file.WriteLine("DesiredColor=1")
             Case "8 bit" : file.WriteLine("DesiredColor=2")
             Case "16 bit" : file.WriteLine("DesiredColor=4")
