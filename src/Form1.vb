@@ -231,17 +231,16 @@ Public Class Form1
         End Select
 
         Try
-            Dim keyexist As Boolean = True
+            Dim keyMissing As Boolean = True
             Reg2 = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Citrix", True)
-            ' keyexist stays True while the CitrixQuickLaunch subkey is missing, and the name is
-            ' compared case-insensitively. A missing Software\Citrix key throws and takes the
-            ' fatal exit path.
+            ' The subkey's name is compared case-insensitively. A missing Software\Citrix key
+            ' throws and takes the fatal exit path.
             For Each key As String In Reg2.GetSubKeyNames
                 If key.ToLower = "citrixquicklaunch" Then
-                    keyexist = False
+                    keyMissing = False
                 End If
             Next
-            If keyexist = True Then
+            If keyMissing = True Then
                 Reg2.CreateSubKey("CitrixQuickLaunch")
             End If
         Catch ex As Exception
